@@ -15,6 +15,11 @@ Public Class Form1
         Text1.Text = "Waiting , connexion in progress"
         Timer1.Interval = 100
         Check1.Enabled = False
+        Timer1.Start()
+    End Sub
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        Timer1.Stop()
+        Connect()
     End Sub
     Private Sub Connect()
         Dim Logtarget As String

@@ -23,6 +23,7 @@ End Class
 Public Class Form1Tests
     Implements IDisposable
 
+    Private Const Waiting As String = "Waiting , connexion in progress"
     Private ReadOnly peer As New TelnetPeer()
     Private ReadOnly form As New Form1()
 
@@ -34,6 +35,34 @@ Public Class Form1Tests
     Public Sub Dispose() Implements IDisposable.Dispose
         form.Close()
         peer.Dispose()
+    End Sub
+
+    ''' <summary>Runs the message loop until Timer1 has made Form1 connect, and returns Text1.</summary>
+    Private Function TextOnceConnected() As String
+        Dim deadline As DateTime = DateTime.Now.AddSeconds(15)
+        While form.Text1.Text = Waiting AndAlso DateTime.Now < deadline
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        End While
+        Return form.Text1.Text
+    End Function
+
+    <Fact>
+    Public Sub Button1ConnectsAsGuestOnTimer1()
+        form.Check1.Checked = True
+        form.Button1.PerformClick()
+        Assert.Equal(Waiting, form.Text1.Text)
+        Assert.False(form.Check1.Enabled)
+        Assert.Equal("Connexion establish with the target and login send", TextOnceConnected())
+        Assert.True(peer.LoggedIn.Wait(5000))
+        Assert.Equal("Guest", peer.Login)
+    End Sub
+
+    <Fact>
+    Public Sub Button1ReportsTheFailureWhenNoServerAnswers()
+        peer.Dispose()
+        form.Button1.PerformClick()
+        Assert.Equal("Failed to connect on Telnet target -2", TextOnceConnected())
     End Sub
 
     <Fact>
