@@ -10,24 +10,35 @@ namespace WindowsApplication1.Tests
 {
     public class StartTests
     {
+        /// <summary>Once a form that fits is open, hands it to act on the message loop; returns the timer that looks.</summary>
+        internal static Timer WhenShown(Func<Form, bool> fits, Action<Form> act)
+        {
+            Timer timer = new Timer { Interval = 50 };
+            timer.Tick += (sender, e) =>
+            {
+                Form form = Application.OpenForms.Cast<Form>().FirstOrDefault(fits);
+                if (form == null)
+                    return;
+                timer.Stop();
+                act(form);
+            };
+            timer.Start();
+            return timer;
+        }
+
         [Fact]
         public void StartOpensForm1AndClosingItEndsTheSessionsAndTheProgram()
         {
             using (TelnetPeer peer = new TelnetPeer())
             {
                 Form1 shown = null;
-                Timer timer = new Timer { Interval = 50 };
-                timer.Tick += (sender, e) =>
+                WhenShown(form => form is Form1 && form.Visible, form =>
                 {
-                    shown = Application.OpenForms.OfType<Form1>().FirstOrDefault(form => form.Visible);
-                    if (shown == null)
-                        return;
-                    timer.Stop();
+                    shown = (Form1)form;
                     shown.Serveur.Text = "myhost";
                     shown.test.PerformClick();
                     shown.Close();
-                };
-                timer.Start();
+                });
                 // Main returns once its main form is closed.
                 typeof(Form1).Assembly.EntryPoint.Invoke(null, new object[] { new string[0] });
                 Assert.NotNull(shown);
@@ -65,17 +76,11 @@ namespace WindowsApplication1.Tests
         private static string ClickAndDismissMessageBox(Button button)
         {
             string text = null;
-            Timer timer = new Timer { Interval = 50 };
-            timer.Tick += (sender, e) =>
+            Timer timer = StartTests.WhenShown(form => !(form is Form1), box =>
             {
-                Form box = Application.OpenForms.Cast<Form>().FirstOrDefault(form => !(form is Form1));
-                if (box == null)
-                    return;
-                timer.Stop();
                 text = (string)box.GetType().GetField("msgbox_text", BindingFlags.NonPublic | BindingFlags.Instance).GetValue(box);
                 box.Controls.OfType<Button>().First().PerformClick();
-            };
-            timer.Start();
+            });
             button.PerformClick();
             timer.Stop();
             return text;

@@ -1,19 +1,29 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 Public Class StartTests
-    <Fact>
-    Public Sub StartOpensForm1AsTheMainForm()
-        Dim shown As Form1 = Nothing
+    ''' <summary>Once a form that fits is open, hands it to act on the message loop; returns the timer that looks.</summary>
+    Friend Shared Function WhenShown(fits As Func(Of Form, Boolean), act As Action(Of Form)) As Timer
         Dim timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick,
             Sub()
-                shown = Application.OpenForms.OfType(Of Form1)().FirstOrDefault(Function(f) f.Visible)
-                If shown IsNot Nothing Then
+                Dim found As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(fits)
+                If found IsNot Nothing Then
                     timer.Stop()
-                    shown.Close()
+                    act(found)
                 End If
             End Sub
         timer.Start()
+        Return timer
+    End Function
+
+    <Fact>
+    Public Sub StartOpensForm1AsTheMainForm()
+        Dim shown As Form = Nothing
+        WhenShown(Function(f) TypeOf f Is Form1 AndAlso f.Visible,
+            Sub(f)
+                shown = f
+                f.Close()
+            End Sub)
         ' Main returns once its main form is closed.
         GetType(Form1).Assembly.EntryPoint.Invoke(Nothing, New Object() {New String() {}})
         Assert.NotNull(shown)
@@ -68,18 +78,13 @@ Public Class Form1Tests
     <Fact>
     Public Sub Button9ShowsTheResult()
         Dim text As String = Nothing
-        Dim timer As New Timer With {.Interval = 50}
-        AddHandler timer.Tick,
-            Sub()
-                Dim box As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) TypeOf f IsNot Form1)
-                If box IsNot Nothing Then
-                    timer.Stop()
-                    text = CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box))
-                    box.Controls.OfType(Of Button)().First().PerformClick()
-                End If
-            End Sub
-        timer.Start()
+        Dim timer As Timer = StartTests.WhenShown(Function(f) TypeOf f IsNot Form1,
+            Sub(box)
+                text = CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box))
+                box.Controls.OfType(Of Button)().First().PerformClick()
+            End Sub)
         form.Button9.PerformClick()
+        timer.Stop()
         Assert.Equal("result : 0", text)
     End Sub
 End Class
