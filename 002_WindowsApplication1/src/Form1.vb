@@ -20,6 +20,7 @@ Public Class Form1
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Timer1.Stop()
         Connect()
+        Check1.Enabled = True
     End Sub
     Private Sub Connect()
         Dim Logtarget As String

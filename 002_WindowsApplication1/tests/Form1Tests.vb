@@ -64,6 +64,7 @@ Public Class Form1Tests
         Assert.Equal(Waiting, form.Text1.Text)
         Assert.False(form.Check1.Enabled)
         Assert.Equal("Connexion establish with the target and login send", TextOnceConnected())
+        Assert.True(form.Check1.Enabled)
         Assert.True(peer.LoggedIn.Wait(5000))
         Assert.Equal("Guest", peer.Login)
     End Sub
