@@ -28,9 +28,9 @@ Public Class Form1
         Dim logname As String
         Dim passwd As String
         ' The checkbox chooses the display flag: checked passes 1, unchecked passes 0.
-        Dim Hidemenu As Boolean = Check1.Checked
+        Dim Display As Boolean = Check1.Checked
 
-        If Hidemenu = True Then
+        If Display = True Then
             Logtarget = "bbs.iscabbs.com"
 
             logname = "Guest"
