@@ -304,15 +304,15 @@ namespace WindowsApplication1
             [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
             set
             {
-                System.EventHandler value2 = new System.EventHandler(test_Click);
+                System.EventHandler handler = new System.EventHandler(test_Click);
                 if (_test != null)
                 {
-                    _test.Click -= value2;
+                    _test.Click -= handler;
                 }
                 _test = value;
                 if (_test != null)
                 {
-                    _test.Click += value2;
+                    _test.Click += handler;
                 }
             }
         }
@@ -325,15 +325,15 @@ namespace WindowsApplication1
             [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
             set
             {
-                System.EventHandler value2 = new System.EventHandler(Button1_Click);
+                System.EventHandler handler = new System.EventHandler(Button1_Click);
                 if (_Button1 != null)
                 {
-                    _Button1.Click -= value2;
+                    _Button1.Click -= handler;
                 }
                 _Button1 = value;
                 if (_Button1 != null)
                 {
-                    _Button1.Click += value2;
+                    _Button1.Click += handler;
                 }
             }
         }
@@ -347,15 +347,15 @@ namespace WindowsApplication1
             [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
             set
             {
-                System.EventHandler value2 = new System.EventHandler(Button2_Click);
+                System.EventHandler handler = new System.EventHandler(Button2_Click);
                 if (_Button2 != null)
                 {
-                    _Button2.Click -= value2;
+                    _Button2.Click -= handler;
                 }
                 _Button2 = value;
                 if (_Button2 != null)
                 {
-                    _Button2.Click += value2;
+                    _Button2.Click += handler;
                 }
             }
         }
@@ -488,15 +488,15 @@ namespace WindowsApplication1
             [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
             set
             {
-                System.EventHandler value2 = new System.EventHandler(Button3_Click);
+                System.EventHandler handler = new System.EventHandler(Button3_Click);
                 if (_Button3 != null)
                 {
-                    _Button3.Click -= value2;
+                    _Button3.Click -= handler;
                 }
                 _Button3 = value;
                 if (_Button3 != null)
                 {
-                    _Button3.Click += value2;
+                    _Button3.Click += handler;
                 }
             }
         }
