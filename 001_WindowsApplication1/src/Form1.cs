@@ -1,5 +1,4 @@
 using System;
-using System.Collections.Generic;
 using System.Windows.Forms;
 
 // CallingConvention
@@ -17,8 +16,6 @@ namespace WindowsApplication1
         public Form1()
         {
             FormClosed += new System.Windows.Forms.FormClosedEventHandler(Form1_FormClosed);
-            lock (__ENCList)
-                __ENCList.Add(new WeakReference(this));
             //This call is required by the Windows Form Designer.
             InitializeComponent();
 
@@ -184,8 +181,6 @@ namespace WindowsApplication1
             }
             TextBox1.Enabled = true;
         }
-
-        private static List<WeakReference> __ENCList = new List<WeakReference>();
     }
 
 }
